@@ -101,12 +101,7 @@ Public Class Form1
         End Try
         LearnedMx.ClearOlderThan(days)
 
-        SyncLock sortlock
-            For Each addresses As List(Of String) In sorted.Values
-                addresses.Clear()
-            Next
-            processed = 0
-        End SyncLock
+        clearsorted()
         cancelled = False
         judgezimbra = BarCheckItem1.Checked
         setrunning(True)
@@ -121,6 +116,15 @@ Public Class Form1
         Next
         Timer1.Start()
 
+    End Sub
+
+    Private Sub clearsorted()
+        SyncLock sortlock
+            For Each addresses As List(Of String) In sorted.Values
+                addresses.Clear()
+            Next
+            processed = 0
+        End SyncLock
     End Sub
 
     ''' <summary>Sorts one worker's slice; stops after the address in hand once cancelled.</summary>
@@ -244,12 +248,7 @@ Public Class Form1
     Private Sub BarLargeButtonItem4_ItemClick(sender As Object, e As ItemClickEventArgs) Handles BarLargeButtonItem4.ItemClick
 
         emaillist.Clear()
-        SyncLock sortlock
-            For Each addresses As List(Of String) In sorted.Values
-                addresses.Clear()
-            Next
-            processed = 0
-        End SyncLock
+        clearsorted()
         For i = 0 To designertexts.Length - 1
             ImageListBoxControl1.Items(i).Value = designertexts(i)
         Next
