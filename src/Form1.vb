@@ -93,13 +93,7 @@ Public Class Form1
 
         ' CacheOptions promises that older entries are cleared on the next sorting run.
         LearnedMx.ResetSessionStats()
-        Dim days As Integer = 0
-        Try
-            Dim settings = New My.Settings()
-            days = settings.LearnedCacheDays
-        Catch
-        End Try
-        LearnedMx.ClearOlderThan(days)
+        LearnedMx.ClearOlderThan(LearnedMx.ReadExpiryDaysFromSettings())
 
         clearsorted()
         cancelled = False

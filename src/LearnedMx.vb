@@ -374,7 +374,7 @@ Public Class LearnedMx
 
   ''' <summary>Reads the <c>LearnedCacheDays</c> setting, falling back to
   ''' <see cref="DefaultDays"/> on any failure or a value below 1.</summary>
-  Private Shared Function ReadExpiryDaysFromSettings() As Integer
+  Friend Shared Function ReadExpiryDaysFromSettings() As Integer
     Dim days As Integer = DefaultDays
     Try
       ' A missing or unreadable setting keeps the default.
