@@ -52,6 +52,10 @@ Public Class LearnedMx
   Private Shared dirty As Boolean = False
   Private Shared expiryDays As Integer = DefaultDays
 
+  ''' <summary>Cutoff of the last <see cref="ClearOlderThan"/>; disk lines learned before it are
+  ''' not merged back in.</summary>
+  Private Shared clearedBefore As Date = Date.MinValue
+
   ''' <summary>Number of lookups answered from the learned stores this session.</summary>
   Private Shared learnedHits As Integer = 0
 
@@ -162,6 +166,7 @@ Public Class LearnedMx
       days = DefaultDays
     End If
     EnsureLoaded()
+    clearedBefore = Date.UtcNow.AddDays(-days)
     RemoveOlder(mxstore, days)
     RemoveOlder(zimbrastore, days)
   End Sub
@@ -229,8 +234,8 @@ Public Class LearnedMx
         Dim domain As String = Nothing
         Dim entry As LearnedEntry = ParseLine(line, domain)
         ' ParseLine sets domain to Nothing whenever it returns Nothing, so this check must come
-        ' first. IsExpired would fail on a Nothing entry.
-        If domain Is Nothing OrElse IsExpired(entry) Then
+        ' first. IsExpired would fail on a Nothing entry. Lines older than the last clear stay out.
+        If domain Is Nothing OrElse IsExpired(entry) OrElse entry.LearnedOn < clearedBefore Then
           Continue For
         End If
         ' During a save merge the store already holds the session's entries, so disk lines only

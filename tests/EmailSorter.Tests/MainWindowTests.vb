@@ -78,6 +78,13 @@ Public Class MainWindowTests
         Assert.Contains(LearnedMx.SessionLearnedHits & " answered from the learned cache", window.StatusLabel.Caption)
         Dim store = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "RALLARIX", "EmailSorter", "learnedmx.txt")
         Assert.Contains(IO.File.ReadAllLines(store), Function(l) l.StartsWith("contoso-corp.test|contoso-corp-test.mail.protection.outlook.com"))
+
+        ' A clear shorter than the lifetime reaches the file, even for a line the save merges in.
+        IO.File.AppendAllLines(store, {"stale.test|mx.stale.test|" & Date.UtcNow.AddDays(-10).ToString("yyyyMMdd")})
+        LearnedMx.RecordMx("fresh.test", "mx.fresh.test")
+        LearnedMx.ClearOlderThan(5)
+        LearnedMx.SaveAll()
+        Assert.DoesNotContain(IO.File.ReadAllLines(store), Function(l) l.StartsWith("stale.test|"))
     End Sub
 
     <Fact>
