@@ -12,7 +12,7 @@ Public Class CacheOptions
             Dim settings = New My.Settings()
             SpinEdit1.Value = settings.LearnedCacheDays
         Catch
-            SpinEdit1.Value = 29
+            SpinEdit1.Value = LearnedMx.DefaultDays
         End Try
 
         ' The counts come straight from LearnedMx, so they show the cache as it stands when the

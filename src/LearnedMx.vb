@@ -30,7 +30,7 @@ Public Class LearnedMx
 
   ''' <summary>Default lifetime for a learned entry (in days), used when the
   ''' setting cannot be read or is less than 1.</summary>
-  Private Const DefaultDays As Integer = 29
+  Friend Const DefaultDays As Integer = 29
 
   ''' <summary>
   ''' Created only by SaveAll. Loading checks File.Exists, so a missing folder just means an empty
