@@ -2,11 +2,8 @@ Public Class DistributionClass
     Function Calcuatearr(urllist As Chilkat.StringArray, arrpos As Integer, totalconn As Integer) As Chilkat.StringArray
         Dim temparr As New Chilkat.StringArray
         Try
-            Dim sizex As Integer
-            ' Get number of items
-            sizex = urllist.Count - 1
             temparr.Clear()
-            For i = arrpos To sizex Step totalconn
+            For i = arrpos To urllist.Count - 1 Step totalconn
                 temparr.Append(urllist.GetString(i))
             Next
         Catch Ex As Exception

@@ -4,29 +4,24 @@ Imports System.Text.RegularExpressions
 Public Class ExtractFunction
     'Pre-compiling reguar expression
     Dim Shared emailregex As Regex = New Regex("\b[\d._a-z-]+@[\d.a-z-]+\.[a-z]{2,6}", RegexOptions.IgnoreCase Or RegexOptions.Compiled)
-    Public Function Extractregularexpression(ByVal sha As String) As MatchCollection
-        Return emailregex.Matches(sha)
+    Public Function Extractregularexpression(ByVal text As String) As MatchCollection
+        Return emailregex.Matches(text)
     End Function
     Public Function Startextraction(ByVal filename As String, Optional ByVal opermode As Integer = 0) As Chilkat.StringArray
         Dim sa As New Chilkat.StringArray
-        Dim retstr As New Chilkat.StringArray
-        Dim matches As MatchCollection
+        Dim lines As New Chilkat.StringArray
         'Make string array object
         sa.Unique = True
         If opermode = 0 Then
-            retstr.LoadFromFile(filename)
+            lines.LoadFromFile(filename)
         Else
-            retstr.LoadFromText(filename)
+            lines.LoadFromText(filename)
         End If
 
-        Dim sz, i As Integer
-        sz = retstr.Length - 1
-
         'For each string in array
-        For i = 0 To sz
+        For i = 0 To lines.Length - 1
 
-            matches = Extractregularexpression(retstr.GetString(i))
-            For Each match As Match In matches
+            For Each match As Match In Extractregularexpression(lines.GetString(i))
 
                 sa.Append(match.Value)
             Next match

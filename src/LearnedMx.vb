@@ -280,8 +280,7 @@ Public Class LearnedMx
       domain = Nothing
       Return Nothing
     End If
-    Dim entry As New LearnedEntry(result, learnedOn)
-    Return entry
+    Return New LearnedEntry(result, learnedOn)
   End Function
 
   ''' <summary>True when the entry was learned more than the configured
