@@ -1,10 +1,10 @@
 Public Class DistributionClass
-    Function Calcuatearr(urllist As Chilkat.StringArray, arrpos As Integer, totalconn As Integer) As Chilkat.StringArray
+    Function Calcuatearr(emaillist As Chilkat.StringArray, arrpos As Integer, totalthreads As Integer) As Chilkat.StringArray
         Dim temparr As New Chilkat.StringArray
         Try
             temparr.Clear()
-            For i = arrpos To urllist.Count - 1 Step totalconn
-                temparr.Append(urllist.GetString(i))
+            For i = arrpos To emaillist.Count - 1 Step totalthreads
+                temparr.Append(emaillist.GetString(i))
             Next
         Catch Ex As Exception
 
